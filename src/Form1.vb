@@ -167,9 +167,9 @@ Public Class Form1
         End If
         RadioButton1.Checked = True
         ' Button1_Click reads only the hour, minute and second of DateTimePicker3. Today's date is
-        ' there just to form a complete date string, which is parsed with the current culture.
-        ' Example: "00:05:00" gives a countdown of 300 seconds.
-        DateTimePicker3.Value = Format(Date.Now, "dd.MM.yyyy") + " " + cas
+        ' there just to form a complete date string, in the yyyy-MM-dd form that parses under every
+        ' culture. Example: "00:05:00" gives a countdown of 300 seconds.
+        DateTimePicker3.Value = Format(Date.Now, "yyyy-MM-dd") + " " + cas
         ' PerformClick does nothing unless Button1 can be selected, which needs the window shown
         ' and its tab page selected. That is why the window is shown above and the tab is switched
         ' before the click.
