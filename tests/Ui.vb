@@ -13,6 +13,7 @@ Module Ui
     Public Zpravy As New List(Of String)
     Private ReadOnly Prace As New Concurrent.BlockingCollection(Of Action)
     Private ReadOnly Casovace As New List(Of Windows.Forms.Timer)
+    Private ReadOnly Zavrene As New HashSet(Of Form)
     Private ReadOnly UiVlakno As Thread = SpustVlakno()
 
     ReadOnly Property Forms As Global.Automaticke_Vypnuti_PC.My.MyProject.MyForms
@@ -63,6 +64,7 @@ Module Ui
                               casovac.Dispose()
                           Next
                           Casovace.Clear()
+                          Zavrene.Clear()
                           Forms.about = Nothing
                           Forms.nastaveni = Nothing
                           Forms.updater = Nothing
@@ -100,7 +102,7 @@ Module Ui
         Casovace.Add(casovac)
         AddHandler casovac.Tick, Sub()
                                      For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                         If f.GetType().Name = "MessageBoxForm" Then
+                                         If f.GetType().Name = "MessageBoxForm" AndAlso Zavrene.Add(f) Then
                                              Zpravy.Add(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                                              f.Close()
                                          End If
