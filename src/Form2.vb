@@ -14,6 +14,7 @@ Public Class Form2
                 Form1.vynuceneuk = Form1.Nastaveni_load("vynuceneuk", Form1.vynuceneuk, "")
                 Form1.kontrolaver = Form1.Nastaveni_load("kontrolaver", Form1.kontrolaver, "")
                 Form1.zobrazoznam = Form1.Nastaveni_load("zobrazoznam", Form1.zobrazoznam, "")
+                Form1.server = Form1.Nastaveni_load("server", Form1.server, "")
                 kontrolaver = Form1.kontrolaver
             End If
         Catch ex As Exception
@@ -26,7 +27,8 @@ Public Class Form2
             Me.Text = "Automatické Vypnutí PC | Loading"
             Label1.Text = "Loading program and checking for new version.."
         End If
-        BackgroundWorker1.RunWorkerAsync()
+        ' The worker gets the server as its argument: on its own thread, Form1 is another instance.
+        BackgroundWorker1.RunWorkerAsync(Form1.server)
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(sender As System.Object, e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
@@ -35,7 +37,7 @@ Public Class Form2
                 If My.Computer.Network.IsAvailable Then
                     Dim wc As New WebClient()
                     wc.Encoding = Encoding.UTF8
-                    Dim source_code As String = wc.DownloadString("http://" & Form1.server & "/automatvyppc/verze.dat")
+                    Dim source_code As String = wc.DownloadString("http://" & e.Argument & "/automatvyppc/verze.dat")
                     update_verze = source_code
                     If source_code > Application.ProductVersion Then
                         novav = True
