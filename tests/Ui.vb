@@ -95,15 +95,15 @@ Module Ui
 
     ''' <summary>
     ''' Once podminka holds, runs akce from the message loop, also inside a modal dialog. Every
-    ''' tick first closes an open message box and keeps its text.
+    ''' tick first closes an open message box (again, until it is gone) and keeps its text once.
     ''' </summary>
     Sub Potom(podminka As Func(Of Boolean), akce As Action)
         Dim casovac As New Windows.Forms.Timer With {.Interval = 20}
         Casovace.Add(casovac)
         AddHandler casovac.Tick, Sub()
                                      For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                         If f.GetType().Name = "MessageBoxForm" AndAlso Zavrene.Add(f) Then
-                                             Zpravy.Add(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
+                                         If f.GetType().Name = "MessageBoxForm" Then
+                                             If Zavrene.Add(f) Then Zpravy.Add(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f))
                                              f.Close()
                                          End If
                                      Next
