@@ -1,9 +1,14 @@
 Public Class ActionTests
     Const Anglicky = "jazyk=en" & vbCrLf & "kontrolaver=0" & vbCrLf
 
-    Shared Function Odpocet(cas As String) As Date
-        Return Date.Today + TimeSpan.Parse(cas)
-    End Function
+    ''' <summary>Starts the countdown tab's action after cas ("HH:mm:ss") as a user does.</summary>
+    Shared Sub Odpocet(cas As String)
+        With Forms.Form1
+            .TabControl1.SelectedIndex = 1
+            .DateTimePicker3.Value = Date.Today + TimeSpan.Parse(cas)
+            .Button1.PerformClick()
+        End With
+    End Sub
 
     Shared Function Necinny() As Boolean
         With Forms.Form1
@@ -19,9 +24,7 @@ Public Class ActionTests
             Sub()
                 Start()
                 With Forms.Form1
-                    .TabControl1.SelectedIndex = 1
-                    .DateTimePicker3.Value = Odpocet("00:00:02")
-                    .Button1.PerformClick()
+                    Odpocet("00:00:02")
                     Assert.True(.zaurcitycas.Enabled)
                     Assert.False(.TabPage1.Enabled)
                     Assert.True(Wait(Function() .NotifyIcon1.Text = "Shutdown - 0 h, 0 m, 1s."))
@@ -41,14 +44,12 @@ Public Class ActionTests
             Sub()
                 Start()
                 With Forms.Form1
-                    .TabControl1.SelectedIndex = 1
                     .RadioButton3.Checked = True
-                    .DateTimePicker3.Value = Odpocet("00:00:01")
-                    .Button1.PerformClick()
+                    Odpocet("00:00:01")
                     Assert.True(Wait(Function() Log() <> ""))
                     Assert.Equal("Shutdown -r -t 0" & vbLf, Log())
                     .RadioButton9.Checked = True
-                    .Button1.PerformClick()
+                    Odpocet("00:00:01")
                     Assert.True(Wait(Function() Log().Contains("rundll32")))
                     Assert.Equal("Shutdown -r -t 0" & vbLf & "rundll32.exe user32.dll,LockWorkStation" & vbLf, Log())
                 End With
@@ -64,12 +65,10 @@ Public Class ActionTests
                 Process.Start("chmod", "+x " & soubor).WaitForExit()
                 Start()
                 With Forms.Form1
-                    .TabControl1.SelectedIndex = 1
                     .RadioButton8.Checked = True
                     Assert.True(.Button5.Enabled)
                     .OpenFileDialog1.FileName = soubor
-                    .DateTimePicker3.Value = Odpocet("00:00:01")
-                    .Button1.PerformClick()
+                    Odpocet("00:00:01")
                     Assert.True(Wait(Function() Log() <> ""))
                     Assert.Equal("spusteno" & vbLf, Log())
                     Assert.Equal("The file has been run.", .ToolStripStatusLabel2.Text)
@@ -83,14 +82,11 @@ Public Class ActionTests
             Sub()
                 Start()
                 With Forms.Form1
-                    .TabControl1.SelectedIndex = 1
-                    .DateTimePicker3.Value = Odpocet("00:00:00")
-                    .Button1.PerformClick()
+                    Odpocet("00:00:00")
                     Assert.True(Wait(Function() Zpravy.Count = 1))
-                    .DateTimePicker3.Value = Odpocet("00:00:05")
                     .RadioButton8.Checked = True
                     .OpenFileDialog1.FileName = Path.Combine(ProgramDir, "neni.sh")
-                    .Button1.PerformClick()
+                    Odpocet("00:00:05")
                     Assert.True(Wait(Function() Zpravy.Count = 2))
                     Assert.Equal({"The minimum value can be '00:00:01'!", "Must be selected an existing file to run!"}, Zpravy)
                     Assert.True(Necinny())
@@ -145,9 +141,7 @@ Public Class ActionTests
             Sub()
                 Start()
                 With Forms.Form1
-                    .TabControl1.SelectedIndex = 1
-                    .DateTimePicker3.Value = Odpocet("00:02:01")
-                    .Button1.PerformClick()
+                    Odpocet("00:02:01")
                     Assert.Equal("Remaining 2 minutes to shut down the computer.", Bubliny())
                     .Button3.PerformClick()
                     .TabControl1.SelectedIndex = 0
@@ -158,8 +152,7 @@ Public Class ActionTests
                     Assert.Equal("Remaining 2 minutes to restart the computer.", Bubliny())
                     .Button2.PerformClick()
                     .zobrazoznam = 0
-                    .TabControl1.SelectedIndex = 1
-                    .Button1.PerformClick()
+                    Odpocet("00:02:01")
                     Assert.Equal("", Bubliny())
                 End With
             End Sub)

@@ -10,10 +10,8 @@ Public Class MenuTests
             Sub()
                 Start()
                 With Forms.Form1
-                    .TabControl1.SelectedIndex = 1
-                    .DateTimePicker3.Value = Date.Today.AddMinutes(10)
                     For Each zrusit As Action In {Sub() .Button3.PerformClick(), Sub() .ZrušitToolStripMenuItem.PerformClick()}
-                        .Button1.PerformClick()
+                        ActionTests.Odpocet("00:10:00")
                         Assert.True(.ZrušitToolStripMenuItem.Enabled)
                         zrusit()
                         Assert.True(ActionTests.Necinny())
