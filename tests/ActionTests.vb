@@ -1,5 +1,5 @@
 Public Class ActionTests
-    Const Anglicky = "jazyk=en" & vbCrLf & "kontrolaver=0" & vbCrLf
+    Friend Const Anglicky = "jazyk=en" & vbCrLf & "kontrolaver=0" & vbCrLf
 
     ''' <summary>Starts the countdown tab's action after cas ("HH:mm:ss") as a user does.</summary>
     Shared Sub Odpocet(cas As String)

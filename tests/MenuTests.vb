@@ -2,11 +2,9 @@ Imports System.Globalization
 Imports System.Threading
 
 Public Class MenuTests
-    Const Anglicky = "jazyk=en" & vbCrLf & "kontrolaver=0" & vbCrLf
-
     <Fact>
     Sub Cancel_buttons_and_menu_return_to_idle()
-        Run(Anglicky,
+        Run(ActionTests.Anglicky,
             Sub()
                 Start()
                 With Forms.Form1
@@ -34,7 +32,7 @@ Public Class MenuTests
 
     <Fact>
     Sub Quick_actions_now_run_their_commands()
-        Run(Anglicky & "vynuceneuk=1",
+        Run(ActionTests.Anglicky & "vynuceneuk=1",
             Sub()
                 Start()
                 With Forms.Form1
@@ -55,7 +53,7 @@ Public Class MenuTests
 
     <Fact>
     Sub Quick_shutdown_in_5_minutes_starts_countdown_under_invariant_culture()
-        Run(Anglicky,
+        Run(ActionTests.Anglicky,
             Sub()
                 Dim kultura = Thread.CurrentThread.CurrentCulture
                 Thread.CurrentThread.CurrentCulture = CultureInfo.InvariantCulture
@@ -84,7 +82,7 @@ Public Class MenuTests
     ''' </summary>
     <Fact>
     Sub Minimize_hides_to_tray_only_when_enabled_and_menu_toggles_window()
-        Run(Anglicky & "skryt_minim=1",
+        Run(ActionTests.Anglicky & "skryt_minim=1",
             Sub()
                 Start()
                 With Forms.Form1
@@ -94,7 +92,7 @@ Public Class MenuTests
                     Assert.Equal("Show", .ZobrazitToolStripMenuItem.Text)
                 End With
             End Sub)
-        Run(Anglicky & "skryt_minim=0",
+        Run(ActionTests.Anglicky & "skryt_minim=0",
             Sub()
                 Start()
                 With Forms.Form1
@@ -113,7 +111,7 @@ Public Class MenuTests
 
     <Fact>
     Sub End_closes_main_window()
-        Run(Anglicky,
+        Run(ActionTests.Anglicky,
             Sub()
                 Start()
                 Forms.Form1.KonecToolStripMenuItem.PerformClick()
