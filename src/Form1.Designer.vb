@@ -8,6 +8,8 @@ Partial Class Form1
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
+                'Mono's NotifyIcon(IContainer) does not add the icon to components; left to its finalizer, it hangs the exit
+                NotifyIcon1.Dispose()
             End If
         Finally
             MyBase.Dispose(disposing)

@@ -110,12 +110,15 @@ Public Class MenuTests
     End Sub
 
     <Fact>
-    Sub End_closes_main_window()
+    Sub End_closes_main_window_and_disposes_tray_icon()
         Run(ActionTests.Anglicky,
             Sub()
                 Start()
+                Dim ikonaZrusena = False
+                AddHandler Forms.Form1.NotifyIcon1.Disposed, Sub() ikonaZrusena = True
                 Forms.Form1.KonecToolStripMenuItem.PerformClick()
                 Assert.False(Application.OpenForms.Cast(Of Form).Any(Function(f) TypeOf f Is Global.Automaticke_Vypnuti_PC.Form1))
+                Assert.True(ikonaZrusena)
             End Sub)
     End Sub
 End Class
