@@ -77,8 +77,8 @@ Public Class MenuTests
 
     ''' <summary>
     ''' Needs a window manager (the README's test command starts openbox). Under Mono a window that
-    ''' was hidden while minimized is hidden again when shown (see README), so the menu's toggle is
-    ''' checked with skryt_minim=0.
+    ''' was hidden while minimized with skryt_minim=1 does not come back whole (see README), so the
+    ''' menu's toggle is checked with skryt_minim=0.
     ''' </summary>
     <Fact>
     Sub Minimize_hides_to_tray_only_when_enabled_and_menu_toggles_window()
