@@ -606,9 +606,9 @@ Public Class Form1
             Dim datum_ted As DateTime = Format(Date.Now, "yyyy-MM-dd HH:mm:ss")
             Dim cas = DateTime.Compare(datum_potom, datum_ted)
 
-            ' The action fires only when target and now are equal to the second. This relies on
-            ' the timer ticking more often than once a second.
-            If cas = 0 Then
+            ' The action fires once the target second is reached or has passed, so a tick missed
+            ' while the computer sleeps or the window is busy does not skip it.
+            If cas <= 0 Then
                 If RadioButton4.Checked = True Then             'Vypnout
                     If jazyk = "cz" Then
                         ToolStripStatusLabel2.Text = "Počítač se vypíná."

@@ -118,6 +118,16 @@ Public Class ActionTests
                     Wait(Function() False, 2)
                     Assert.Equal("Shutdown -l -t 0" & vbLf, Log())
                     Assert.True(Necinny())
+                    ' A window that is busy through the target second still acts once it runs again.
+                    cil = Date.Now.AddSeconds(1)
+                    .DateTimePicker1.Value = cil
+                    .DateTimePicker2.Value = cil
+                    .RadioButton6.Checked = True
+                    .Button4.PerformClick()
+                    Threading.Thread.Sleep(2500)
+                    Assert.True(Wait(Function() Log().Contains("-r")))
+                    Assert.Equal("Shutdown -l -t 0" & vbLf & "Shutdown -r -t 0" & vbLf, Log())
+                    Assert.True(Necinny())
                 End With
             End Sub)
     End Sub
