@@ -38,8 +38,8 @@ Public Class Form2
                     Dim wc As New WebClient()
                     wc.Encoding = Encoding.UTF8
                     Dim source_code As String = wc.DownloadString("http://" & e.Argument & "/automatvyppc/verze.dat")
-                    update_verze = source_code
-                    If source_code > Application.ProductVersion Then
+                    update_verze = source_code.Trim()
+                    If New Version(update_verze) > New Version(Application.ProductVersion) Then
                         novav = True
                     End If
                 End If

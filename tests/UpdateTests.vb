@@ -50,7 +50,7 @@ Public Class UpdateTests
 
     <Fact>
     Sub Same_or_older_version_or_check_off_goes_straight_to_Form1()
-        For Each nastaveni In {"server=" & Server("1.0.0", "", ""), "server=" & Server("0.9.0", "", ""), "kontrolaver=0" & vbCrLf & "server=" & Server("9.0.0", "", "")}
+        For Each nastaveni In {"server=" & Server("1.0.0" & vbLf, "", ""), "server=" & Server("0.9.0", "", ""), "kontrolaver=0" & vbCrLf & "server=" & Server("9.0.0", "", "")}
             Run(nastaveni,
                 Sub()
                     Dim otevreno = False
