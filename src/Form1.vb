@@ -681,11 +681,11 @@ Public Class Form1
                 urcitycas.Stop()
                 NotifyIcon1.Text = "Automatické Vypnutí PC"
             Else
-                ' diff.Hours is the hour part only, from 0 to 23, so whole days are left out of
-                ' the text. Example: 1 day, 2 h and 5 min left shows as 2 h, 5 m.
+                ' Whole days count into the hours. Example: 1 day, 2 h and 5 min left shows as
+                ' 26 h, 5 m.
                 Dim diff = datum_potom - datum_ted
                 Dim sekundy = diff.Seconds
-                Dim hodiny = diff.Hours
+                Dim hodiny = diff.Days * 24 + diff.Hours
                 Dim minuty = diff.Minutes
                 Dim akce As String
                 Dim akce2 As String

@@ -61,6 +61,10 @@ Public Class Form2
                 updater.filesname = Form1.Nastaveni_load("nazvy", 1, source_code)
                 updater.velikost = Form1.Nastaveni_load("velikost", 1, source_code)
             Catch ex As Exception
+                ' Without the update details there is nothing to update: go on as with no new version.
+                Form1.Show()
+                Me.Close()
+                Return
             End Try
             new_ver.WebBrowser1.Navigate("http://" & Form1.server & "/automatvyppc/news.php?verze=" & updater.verze & "&jazyk=" & Form1.jazyk)
             If Form1.jazyk = "cz" Then

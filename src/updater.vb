@@ -70,7 +70,9 @@ Public Class updater
         stazeno_soubor_bytes = e.BytesReceived
     End Sub
     Private Sub download_DownloadFileCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.AsyncCompletedEventArgs) Handles download.DownloadFileCompleted
-        If stazeno_soubor_bytes = soubor_velikost_bytes And stazeno_soubor_bytes > 0 Then
+        ' A server that sends no length gives a total of -1: then the file counts as whole when its
+        ' download ends without an error.
+        If (stazeno_soubor_bytes = soubor_velikost_bytes Or (soubor_velikost_bytes < 0 And e.Error Is Nothing)) And stazeno_soubor_bytes > 0 Then
             stazeno += stazeno_soubor
             stazeno_soubor = 0
             soubor_velikost = 0
