@@ -550,7 +550,7 @@ Public Class Form1
     '----------------------------------------------------
     'Zobrazeni casu v nadpisu
     '----------------------------------------------------
-    Private Sub Timer4_Tick(sender As Object, e As EventArgs) Handles datum.Tick
+    Private Sub datum_Tick(sender As Object, e As EventArgs) Handles datum.Tick
         ' The datum timer is enabled from startup with no Interval set, so the Timer default of
         ' 100 ms applies.
         Label18.Text = Format(Date.Now, "dd.MM.yyyy HH:mm:ss")
@@ -1110,7 +1110,7 @@ Public Class Form1
     ''' Unchecking RadioButton7 also raises its CheckedChanged, so Button6 follows RadioButton7
     ''' whichever option replaces it.
     ''' </summary>
-    Private Sub RadioButton10_CheckedChanged_1(sender As Object, e As EventArgs) Handles RadioButton7.CheckedChanged, RadioButton10.CheckedChanged
+    Private Sub RadioButton7_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton7.CheckedChanged, RadioButton10.CheckedChanged
         If RadioButton7.Checked = True Then
             Button6.Enabled = True
         Else
@@ -1122,7 +1122,7 @@ Public Class Form1
     ''' Unchecking RadioButton8 also raises its CheckedChanged, so Button5 follows RadioButton8
     ''' whichever option replaces it.
     ''' </summary>
-    Private Sub RadioButton9_CheckedChanged_1(sender As Object, e As EventArgs) Handles RadioButton9.CheckedChanged, RadioButton8.CheckedChanged
+    Private Sub RadioButton8_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButton9.CheckedChanged, RadioButton8.CheckedChanged
         If RadioButton8.Checked = True Then
             Button5.Enabled = True
         Else
