@@ -481,10 +481,9 @@ Public Class Form1
     'Zobrazeni Menu v lise
     '----------------------------------------------------
     Private Sub ZobrazitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ZobrazitToolStripMenuItem.Click
-        Dim start As Boolean = Visible
         ' Minimizing while the form is still visible lets Form1_SizeChanged relabel the tray item
         ' before Hide.
-        If start = True And WindowState = FormWindowState.Normal Then      'Zjisteni jestli je okno normalni
+        If Visible = True And WindowState = FormWindowState.Normal Then      'Zjisteni jestli je okno normalni
             WindowState = FormWindowState.Minimized
             Hide()                              'Zrychleni zmizeni okna
         Else                                    'Okno je minimalizovane...
@@ -573,8 +572,7 @@ Public Class Form1
     '----------------------------------------------------
     Private Sub NotifyIcon1_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles NotifyIcon1.MouseDoubleClick
         ' Same toggle as the tray menu's show/hide item.
-        Dim start As Boolean = Visible
-        If start = True And WindowState = FormWindowState.Normal Then      'Zjisteni jestli je okno normalni
+        If Visible = True And WindowState = FormWindowState.Normal Then      'Zjisteni jestli je okno normalni
             Hide()                              'Zrychleni zmizeni okna
             WindowState = FormWindowState.Minimized
         Else                                    'Okno je minimalizovane...
