@@ -64,34 +64,34 @@ Public Class nastaveni
         ' they are.
         If Form1.skryt_minim = 1 And CheckBox1.Checked = False Then
             Form1.skryt_minim = 0
-            Form1.Nastaveni_edit("skryt_minim", CStr(0))
+            Form1.Nastaveni_edit("skryt_minim", "0")
         ElseIf Form1.skryt_minim = 0 And CheckBox1.Checked = True Then
             Form1.skryt_minim = 1
-            Form1.Nastaveni_edit("skryt_minim", CStr(1))
+            Form1.Nastaveni_edit("skryt_minim", "1")
         End If
 
         If Form1.vynuceneuk = 1 And CheckBox4.Checked = False Then
             Form1.vynuceneuk = 0
-            Form1.Nastaveni_edit("vynuceneuk", CStr(0))
+            Form1.Nastaveni_edit("vynuceneuk", "0")
         ElseIf Form1.vynuceneuk = 0 And CheckBox4.Checked = True Then
             Form1.vynuceneuk = 1
-            Form1.Nastaveni_edit("vynuceneuk", CStr(1))
+            Form1.Nastaveni_edit("vynuceneuk", "1")
         End If
 
         If Form1.kontrolaver = 1 And CheckBox2.Checked = False Then
             Form1.kontrolaver = 0
-            Form1.Nastaveni_edit("kontrolaver", CStr(0))
+            Form1.Nastaveni_edit("kontrolaver", "0")
         ElseIf Form1.kontrolaver = 0 And CheckBox2.Checked = True Then
             Form1.kontrolaver = 1
-            Form1.Nastaveni_edit("kontrolaver", CStr(1))
+            Form1.Nastaveni_edit("kontrolaver", "1")
         End If
 
         If Form1.zobrazoznam = 1 And CheckBox3.Checked = False Then
             Form1.zobrazoznam = 0
-            Form1.Nastaveni_edit("zobrazoznam", CStr(0))
+            Form1.Nastaveni_edit("zobrazoznam", "0")
         ElseIf Form1.zobrazoznam = 0 And CheckBox3.Checked = True Then
             Form1.zobrazoznam = 1
-            Form1.Nastaveni_edit("zobrazoznam", CStr(1))
+            Form1.Nastaveni_edit("zobrazoznam", "1")
         End If
 
         Try
