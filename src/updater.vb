@@ -97,13 +97,13 @@ Public Class updater
                 Label1.ForeColor = Color.Green
                 If Form1.jazyk = "cz" Then
                     Label1.Text = "Nová verze (" & verze & ") programu úspěšně stažena."
-                    MsgBox("Nová verze (" & verze & ") programu úspěšně stažena." & vbNewLine & "Novou verzi naleznete ve složce s programem.", 0 + MsgBoxStyle.Information)
+                    MsgBox("Nová verze (" & verze & ") programu úspěšně stažena." & vbNewLine & "Novou verzi naleznete ve složce s programem.", MsgBoxStyle.Information)
                 ElseIf Form1.jazyk = "sk" Then
                     Label1.Text = "Nová verzia (" & verze & ") programu úspešne stiahnutá."
-                    MsgBox("Nová verzia (" & verze & ") programu úspešne stiahnutá." & vbNewLine & "Novú verziu nájdete v priečinku s programom.", 0 + MsgBoxStyle.Information)
+                    MsgBox("Nová verzia (" & verze & ") programu úspešne stiahnutá." & vbNewLine & "Novú verziu nájdete v priečinku s programom.", MsgBoxStyle.Information)
                 ElseIf Form1.jazyk = "en" Then
                     Label1.Text = "The new version (" & verze & ") of the program successfully downloaded."
-                    MsgBox("The new version (" & verze & ") of the program successfully downloaded." & vbNewLine & "The new version can be found in the folder with the program.", 0 + MsgBoxStyle.Information)
+                    MsgBox("The new version (" & verze & ") of the program successfully downloaded." & vbNewLine & "The new version can be found in the folder with the program.", MsgBoxStyle.Information)
                 End If
                 End
             End If
